@@ -1,4 +1,3 @@
-''' <summary>The data types of the VPOS web service that IService carries.</summary>
 <DataContract([Namespace]:="http://schemas.datacontract.org/2004/07/")>
 Public Class Authentication
     <DataMember> Public Property UserName As String
